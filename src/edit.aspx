@@ -10,6 +10,42 @@
     <title runat="server"></title>
     <asp:Literal runat="server" ID="litHead"></asp:Literal>
     <telerik:RadCodeBlock ID="RadCodeBlock" runat="server">
+    <script type="text/javascript">
+        // Select All: selects the generated passwords, ready to be copied.
+        function selectAll() {
+            var passwords = document.getElementById("RandomPasswords");
+            passwords.focus();
+            passwords.select();
+        }
+
+        // Enables or disables the validators whose ID starts with the prefix of a tab
+        // (ASP.NET's validation script reads enabled, Mono's _enabled).
+        function ToggleValidators(prefix, enabled) {
+            if (typeof (Page_Validators) == "undefined")
+                return;
+            for (var i = 0; i < Page_Validators.length; i++) {
+                if (Page_Validators[i].id.indexOf(prefix) == 0)
+                    Page_Validators[i].enabled = Page_Validators[i]._enabled = enabled;
+            }
+        }
+
+        // Include Alphanumerics & Special Characters: its tab's validators follow the check box.
+        function ToggleAlphaSpecialValidation(checkBox) {
+            ToggleValidators("AS_", checkBox.checked);
+        }
+
+        // Include Word Phrases: its tab's validators follow the check box.
+        function ToggleWordPhraseValidation(checkBox) {
+            ToggleValidators("WP_", checkBox.checked);
+        }
+
+        // Save: runs the page's client validation, whose summary shows what is wrong.
+        function checkPageValid() {
+            if (typeof (Page_ClientValidate) == "function")
+                return Page_ClientValidate();
+            return true;
+        }
+    </script>
     </telerik:RadCodeBlock>
 </head>
 <body>
