@@ -39,11 +39,15 @@
             ToggleValidators("WP_", checkBox.checked);
         }
 
-        // Save: runs the page's client validation, whose summary shows what is wrong.
+        // Save: runs the page's client validation, whose summary shows what is wrong, and lets
+        // the next postback through (ASP.NET blocks it by Page_BlockSubmit, Mono by validation_result).
         function checkPageValid() {
-            if (typeof (Page_ClientValidate) == "function")
-                return Page_ClientValidate();
-            return true;
+            if (typeof (Page_ClientValidate) != "function")
+                return true;
+            var valid = Page_ClientValidate();
+            Page_BlockSubmit = false;
+            validation_result = true;
+            return valid;
         }
     </script>
     </telerik:RadCodeBlock>

@@ -143,6 +143,14 @@ Namespace Telerik.Web.UI
                 writer.AddStyleAttribute(HtmlTextWriterStyle.Display, "none")
             End If
         End Sub
+
+        ' The content keeps its own layout: Mono's text areas would begin with the writer's indent.
+        Protected Overrides Sub RenderContents(writer As HtmlTextWriter)
+            Dim indent = writer.Indent
+            writer.Indent = 0
+            MyBase.RenderContents(writer)
+            writer.Indent = indent
+        End Sub
     End Class
 
 End Namespace

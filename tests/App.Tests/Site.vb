@@ -38,12 +38,13 @@ Public Class Site
         Return PostBack(html, target, fields)
     End Function
 
-    ' What a browser posts: enabled text and hidden inputs, checked boxes and radio buttons, text areas.
-    Public Shared Function FormFields(html As String) As Dictionary(Of String, String)
+    ' What a browser posts: enabled text and hidden inputs, checked boxes and radio buttons, text areas;
+    ' with disabledToo, what the page shows, disabled fields too.
+    Public Shared Function FormFields(html As String, Optional disabledToo As Boolean = False) As Dictionary(Of String, String)
         Dim fields As New Dictionary(Of String, String)
         For Each input As Match In Regex.Matches(html, "<input" & Attributes & ">")
             Dim tag = input.Value
-            If tag.Contains("disabled=") OrElse Not tag.Contains("name=") Then Continue For
+            If (tag.Contains("disabled=") AndAlso Not disabledToo) OrElse Not tag.Contains("name=") Then Continue For
             Dim type = Attribute(tag, "type")
             If (type = "checkbox" OrElse type = "radio") AndAlso Not tag.Contains("checked=") Then Continue For
             fields(Attribute(tag, "name")) = If(Attribute(tag, "value"), If(type = "checkbox", "on", ""))
