@@ -14,7 +14,6 @@ HTTP_PORT=${HTTP_PORT:-8080}
 FASTCGI_PORT=${FASTCGI_PORT:-9000}
 DATABASE=${DATABASE:-$root/src/App_Data/PasswordGenerator.db}
 SQL_PORT=$(grep -o 'Data Source=127.0.0.1,[0-9]*' src/web.config | cut -d, -f2)
-export MONO_IOMAP=all
 url=http://127.0.0.1:$HTTP_PORT/admin/passwordgenerator/edit.aspx
 
 stop() {
