@@ -67,9 +67,8 @@ Namespace ASP
             Dim ctrl As New HtmlHead("head")
             Head1 = ctrl
             ctrl.ID = "Head1"
-            Dim link As HtmlLink = __BuildControlStyleSheetLink()
             Dim parser As IParserAccessor = ctrl
-            parser.AddParsedSubObject(link)
+            parser.AddParsedSubObject(__BuildControlStyleSheetLink())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "<script type=""text/javascript"" src=""/App_JScript/jquery-1.9.1.min.js""></script>" & vbCrLf & "<script type=""text/javascript"" src=""/App_JScript/cs_library-8000.min.js""></script>" & vbCrLf & "    "))
             parser.AddParsedSubObject(__BuildControlTitle())
             parser.AddParsedSubObject(__BuildControllitHead())
@@ -96,8 +95,7 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControlAlphaSpecialUpdatedControls(collection As Telerik.Web.UI.AjaxUpdatedControlsCollection)
-            Dim updated As Telerik.Web.UI.AjaxUpdatedControl = __BuildControlAlphaSpecialUpdatedControl()
-            collection.Add(updated)
+            collection.Add(__BuildControlAlphaSpecialUpdatedControl())
         End Sub
 
         <DebuggerNonUserCode()>
@@ -118,8 +116,7 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControlWordPhrasesUpdatedControls(collection As Telerik.Web.UI.AjaxUpdatedControlsCollection)
-            Dim updated As Telerik.Web.UI.AjaxUpdatedControl = __BuildControlWordPhrasesUpdatedControl()
-            collection.Add(updated)
+            collection.Add(__BuildControlWordPhrasesUpdatedControl())
         End Sub
 
         <DebuggerNonUserCode()>
@@ -132,10 +129,8 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControlAjaxSettings(collection As Telerik.Web.UI.AjaxSettingsCollection)
-            Dim alphaSetting As Telerik.Web.UI.AjaxSetting = __BuildControlAlphaSpecialAjaxSetting()
-            collection.Add(alphaSetting)
-            Dim wordSetting As Telerik.Web.UI.AjaxSetting = __BuildControlWordPhrasesAjaxSetting()
-            collection.Add(wordSetting)
+            collection.Add(__BuildControlAlphaSpecialAjaxSetting())
+            collection.Add(__BuildControlWordPhrasesAjaxSetting())
         End Sub
 
         <DebuggerNonUserCode()>
@@ -203,14 +198,10 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControlTabs(collection As Telerik.Web.UI.RadTabCollection)
-            Dim detailsTab As Telerik.Web.UI.RadTab = __BuildControlDetailsTab()
-            collection.Add(detailsTab)
-            Dim generateTab As Telerik.Web.UI.RadTab = __BuildControlGenerateTab()
-            collection.Add(generateTab)
-            Dim alphaTab As Telerik.Web.UI.RadTab = __BuildControlAlphaSpecialTab()
-            collection.Add(alphaTab)
-            Dim wordTab As Telerik.Web.UI.RadTab = __BuildControlWordPhrasesTab()
-            collection.Add(wordTab)
+            collection.Add(__BuildControlDetailsTab())
+            collection.Add(__BuildControlGenerateTab())
+            collection.Add(__BuildControlAlphaSpecialTab())
+            collection.Add(__BuildControlWordPhrasesTab())
         End Sub
 
         <DebuggerNonUserCode()>
@@ -607,12 +598,9 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControlPrefixAppendItems(collection As ListItemCollection)
-            Dim prefixItem As ListItem = __BuildControlPrefixItem()
-            collection.Add(prefixItem)
-            Dim appendItem As ListItem = __BuildControlAppendItem()
-            collection.Add(appendItem)
-            Dim insertItem As ListItem = __BuildControlInsertItem()
-            collection.Add(insertItem)
+            collection.Add(__BuildControlPrefixItem())
+            collection.Add(__BuildControlAppendItem())
+            collection.Add(__BuildControlInsertItem())
         End Sub
 
         <DebuggerNonUserCode()>
@@ -653,12 +641,9 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControlSeparateWordsItems(collection As ListItemCollection)
-            Dim dashesItem As ListItem = __BuildControlDashesItem()
-            collection.Add(dashesItem)
-            Dim spacesItem As ListItem = __BuildControlSpacesItem()
-            collection.Add(spacesItem)
-            Dim noSeparationItem As ListItem = __BuildControlNoSeparationItem()
-            collection.Add(noSeparationItem)
+            collection.Add(__BuildControlDashesItem())
+            collection.Add(__BuildControlSpacesItem())
+            collection.Add(__BuildControlNoSeparationItem())
         End Sub
 
         <DebuggerNonUserCode()>
